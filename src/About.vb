@@ -1,0 +1,8 @@
+Public Class About
+
+    Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'Version anzeigen
+        '----------------
+        Version.Text = "Version " & My.Application.Info.Version.ToString
+    End Sub
+End Class

@@ -1,0 +1,23 @@
+Module Helpers
+    ' Writes a blank PNG of the given size to a new temp file and returns its path.
+    Function NewPicture(ByVal width As Integer, ByVal height As Integer) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Using picture As New Bitmap(width, height)
+            picture.Save(file, Imaging.ImageFormat.Png)
+        End Using
+        Return file
+    End Function
+
+    ' Lets the preview finish loading its ImageLocation, as it has done before a user clicks it.
+    Sub WaitForPicture(ByVal preview As PictureBox)
+        Dim limit As Date = Now.AddSeconds(10)
+        Do While preview.Image Is preview.InitialImage And Now < limit
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    ' Raises Click on a control as a mouse click does.
+    Sub ClickOn(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+End Module
