@@ -4,8 +4,9 @@ Module Functions
         Return My.Computer.Registry.GetValue(RegistryPath, KeyName, "False")
     End Function
     Public Function CompileBar(ByVal ResourceEditorPath As String, ByVal FilePath As String) As String
-        ' Both paths are quoted so folders containing spaces reach the tool as one argument each.
-        Dim P As Process = Process.Start("""" & ResourceEditorPath & """", "-nh -o """ & FilePath & """")
+        ' The file path is quoted so folders containing spaces reach the tool as one argument. The
+        ' tool's own path is passed as it is.
+        Dim P As Process = Process.Start(ResourceEditorPath, "-nh -o """ & FilePath & """")
         ' The tool gets 60000 ms, one minute, before it is killed. The .bar path is returned
         ' either way, so the return value does not show whether the compile finished.
         If Not P.WaitForExit(60000) Then
@@ -13,10 +14,10 @@ Module Functions
         End If
         ' This path is derived from FilePath, not checked on disk: C:\x\main.brx gives
         ' C:\x\main.bar.
-        Return GetFilePath(FilePath) & "\" & GetFileName(FilePath) & ".bar"
+        Return GetFilePath(FilePath) & Path.DirectorySeparatorChar & GetFileName(FilePath) & ".bar"
     End Function
     Public Function DecompileBar(ByVal ResourceEditorPath As String, ByVal FilePath As String, ByVal OutputFilePath As String) As String
-        Dim P As Process = Process.Start("""" & ResourceEditorPath & """", "-d """ & FilePath & """ -o """ & OutputFilePath & """")
+        Dim P As Process = Process.Start(ResourceEditorPath, "-d """ & FilePath & """ -o """ & OutputFilePath & """")
         If Not P.WaitForExit(60000) Then
             P.Kill()
         End If
@@ -25,13 +26,13 @@ Module Functions
         Return OutputFilePath
     End Function
     ''' <summary>
-    ''' Returns the text between the last backslash and the last dot, so C:\a\b.c.bar gives b.c.
+    ''' Returns the text between the last path separator (\ on Windows) and the last dot, so C:\a\b.c.bar gives b.c.
     ''' With no dot, or a dot only in a folder name, the loop does not run and the result is Nothing
     ''' rather than "".
     ''' </summary>
     Public Function GetFileName(ByVal FileName As String) As String
         Dim erg As String
-        Dim a As Integer = InStrRev(FileName, "\")
+        Dim a As Integer = InStrRev(FileName, Path.DirectorySeparatorChar)
         Dim b As Integer = InStrRev(FileName, ".")
         For i As Integer = (a + 1) To (b - 1)
             erg &= Mid(FileName, i, 1)
@@ -52,23 +53,23 @@ Module Functions
     End Function
 
     ''' <summary>
-    ''' Returns everything before the last backslash, without it, so C:\a\b.bar gives C:\a. A name
-    ''' with no backslash gives Nothing.
+    ''' Returns everything before the last path separator, without it, so C:\a\b.bar gives C:\a. A
+    ''' name with no separator gives Nothing.
     ''' </summary>
     Public Function GetFilePath(ByVal Filename As String) As String
         Dim erg As String
-        Dim a As Integer = InStrRev(Filename, "\")
+        Dim a As Integer = InStrRev(Filename, Path.DirectorySeparatorChar)
         For i As Integer = 1 To (a - 1)
             erg &= Mid(Filename, i, 1)
         Next
         Return erg
     End Function
     ''' <summary>
-    ''' Returns the text up to and including the first backslash, so C:\a\b.bar gives C:\.
+    ''' Returns the text up to and including the first path separator, so C:\a\b.bar gives C:\.
     ''' </summary>
     Public Function GetDir(ByVal Filename As String) As String
         Dim erg As String
-        Dim a As Integer = InStr(Filename, "\")
+        Dim a As Integer = InStr(Filename, Path.DirectorySeparatorChar)
         For i As Integer = 1 To (a)
             erg &= Mid(Filename, i, 1)
         Next
@@ -84,8 +85,7 @@ Module Functions
         If ReadRegistryString("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Uninstall\{A1D97EFD-364E-45E9-A3CA-394E5F8575B2}", "InstallPath") = "False" Or ReadRegistryString("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Uninstall\{A1D97EFD-364E-45E9-A3CA-394E5F8575B2}", "InstallPath") = "" Then
             ResourceEditor.ShowDialog()
             ' Answering No ends the whole application through End, and so does cancelling the file
-            ' dialog below. Nothing is cached, so without the registry entry this prompt returns
-            ' on every open and every save.
+            ' dialog below. Main keeps the path, so the prompt comes once at start.
             If ResourceEditor.DialogResult = Windows.Forms.DialogResult.No Then
                 End
             Else
@@ -105,7 +105,7 @@ Module Functions
         Else
             ' Registry key names are case-insensitive, so SOFTWARE here reads the same key as
             ' Software above.
-            Return ReadRegistryString("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{A1D97EFD-364E-45E9-A3CA-394E5F8575B2}", "InstallPath") & "\ResourceEditor\brewrc.exe"
+            Return ReadRegistryString("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{A1D97EFD-364E-45E9-A3CA-394E5F8575B2}", "InstallPath") & Path.DirectorySeparatorChar & "ResourceEditor" & Path.DirectorySeparatorChar & "brewrc.exe"
         End If
     End Function
     Public Function CopyFileRename(ByVal OldName As String, ByVal NewName As String, ByVal OldPath As String, ByVal NewPath As String)
@@ -113,8 +113,8 @@ Module Functions
         ' NewPath.
         File.Copy(OldPath & "\" & OldName, NewPath & "\" & NewName)
     End Function
-    Public Function OpenBarFile(ByVal Pfad As String) As Array
-        Dim Output As Array = IO.File.ReadAllLines(DecompileBar(GetResourceEditorPath(), Pfad, GetDir(Pfad) & GetFileName(Pfad) & ".brx"))
+    Public Function OpenBarFile(ByVal ResourceEditorPath As String, ByVal Pfad As String) As Array
+        Dim Output As Array = IO.File.ReadAllLines(DecompileBar(ResourceEditorPath, Pfad, GetDir(Pfad) & GetFileName(Pfad) & ".brx"))
         ' The .brx is removed as soon as its lines are in memory, so callers work on the returned
         ' array only.
         IO.File.Delete(GetDir(Pfad) & GetFileName(Pfad) & ".brx")
@@ -124,10 +124,10 @@ Module Functions
     ''' Pfad is the .brx text to write. The compiler puts the .bar next to it under the same base
     ''' name, and afterwards the .brx of that name in the same folder is deleted.
     ''' </summary>
-    Public Function SaveBarFile(ByVal Pfad As String, ByVal Data As Array)
+    Public Function SaveBarFile(ByVal ResourceEditorPath As String, ByVal Pfad As String, ByVal Data As Array)
         IO.File.WriteAllLines(Pfad, CType(Data, String()))
-        CompileBar(GetResourceEditorPath(), Pfad)
-        IO.File.Delete(GetFilePath(Pfad) & "\" & Functions.GetFileName(Pfad) & ".brx")
+        CompileBar(ResourceEditorPath, Pfad)
+        IO.File.Delete(GetFilePath(Pfad) & Path.DirectorySeparatorChar & Functions.GetFileName(Pfad) & ".brx")
     End Function
     Public Function GetBrxName(ByVal Data As Array) As String
         Dim erg As String = ""

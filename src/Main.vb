@@ -42,7 +42,7 @@ Public Class Main
             Picture_Changed.Items.Clear()
             ' Clears the old preview so nothing from the previous file stays visible.
             Bar_Preview.ImageLocation = ""
-            BarArray = OpenBarFile(OpenFileDialog1.FileName)
+            BarArray = OpenBarFile(ResourceEditorPath, OpenFileDialog1.FileName)
             currentIndex = 0
             ' Stops once fewer than five elements remain from the current index on. An array with
             ' fewer than five elements lists nothing and shows no message.
@@ -131,7 +131,7 @@ Public Class Main
                         If AuflösungImDateinamenToolStripMenuItem.Checked = True Then TempString1 = TempString1 & " [" & GetPictureResolution(Bar_Files_Path.Items(currentIndex), Bar_Preview) & "]"
                         TempString1 = TempString1 & "." & CutMime(GetSMime(BarArray, Picture_Starts.Items(currentIndex)))
                         ' Files of the same name in the target folder are overwritten.
-                        My.Computer.FileSystem.CopyFile(Bar_Files_Path.Items(currentIndex), TempString2 & "\" & ToFileName(TempString1), True)
+                        My.Computer.FileSystem.CopyFile(Bar_Files_Path.Items(currentIndex), TempString2 & IO.Path.DirectorySeparatorChar & ToFileName(TempString1), True)
                     End If
                 Next
                 MsgBox("Alle Dateien wurden erfolgreich gespeichert.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Erfolgreich")
@@ -213,13 +213,13 @@ Public Class Main
                         ' "<name>_changed.<ext>", so 12.png gives 12_changed.png and the extracted
                         ' image stays as it is. A second swap on the same entry starts from the
                         ' new path and gives 12_changed_changed.png.
-                        System.IO.File.Copy(TempString1, GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & "\" & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
+                        System.IO.File.Copy(TempString1, GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
                         ' Setting SelectedIndex on this multi-select list drops any other
                         ' selection and raises Bar_Files_SelectedIndexChanged. That handler still
                         ' reads the previous path, because the path list is updated only on the
                         ' next line.
                         Bar_Files.SelectedIndex = BarfileSelectedIndex
-                        Bar_Files_Path.Items(BarfileSelectedIndex) = GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & "\" & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex))
+                        Bar_Files_Path.Items(BarfileSelectedIndex) = GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex))
                         GetPictureResolution(Bar_Files_Path.Items(BarfileSelectedIndex), Bar_Preview)
                         Bar_Preview.ImageLocation = Bar_Files_Path.Items(BarfileSelectedIndex)
                         ' Marks the entry so that saving reads the new file back into the bundle.
@@ -234,9 +234,9 @@ Public Class Main
                     Next
                     Dim TempString1 As String
                     TempString1 = Graphic_Files_Path.Items(GraphicfileSelectedIndex)
-                    System.IO.File.Copy(TempString1, GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & "\" & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
+                    System.IO.File.Copy(TempString1, GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
                     Bar_Files.SelectedIndex = BarfileSelectedIndex
-                    Bar_Files_Path.Items(BarfileSelectedIndex) = GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & "\" & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex))
+                    Bar_Files_Path.Items(BarfileSelectedIndex) = GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex))
 
                     GetPictureResolution(Bar_Files_Path.Items(BarfileSelectedIndex), Bar_Preview)
                     Bar_Preview.ImageLocation = Bar_Files_Path.Items(BarfileSelectedIndex)
@@ -264,7 +264,7 @@ Public Class Main
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The bundle is written to a .brx file beside the chosen name. For example, choosing
             ' D:\mods\app.bar writes D:\mods\app.brx.
-            Dim brx_path As String = GetFilePath(SaveFileDialog1.FileName) & "\" & GetFileName(SaveFileDialog1.FileName) & ".brx"
+            Dim brx_path As String = GetFilePath(SaveFileDialog1.FileName) & IO.Path.DirectorySeparatorChar & GetFileName(SaveFileDialog1.FileName) & ".brx"
             For currentIndex = 0 To Bar_Files.Items.Count - 1
                 ' Picture_Changed holds the strings "True" and "False", not Boolean values.
                 If Picture_Changed.Items(currentIndex) = "True" Then
@@ -274,7 +274,7 @@ Public Class Main
                     BarArray(Picture_Starts.Items(currentIndex) + 1) = PasteHex(ByteArrayToString(System.IO.File.ReadAllBytes(Bar_Files_Path.Items(currentIndex))))
                 End If
             Next
-            SaveBarFile(brx_path, BarArray)
+            SaveBarFile(ResourceEditorPath, brx_path, BarArray)
         End If
     End Sub
 

@@ -8,6 +8,25 @@ Module Helpers
         Return file
     End Function
 
+    ' .brx lines as the Resource Editor writes them: a png object that takes the default MIME type,
+    ' a text object and a bmp object.
+    Function BrxLines(ByVal pngHex As String, ByVal bmpHex As String) As String()
+        Return {"<?xml version=""1.0"" encoding=""utf-8""?>",
+                "<BREWResources Name=""mainmenuapp_common"" Version=""1"">",
+                "<Defaults MimeType=""image/png"">",
+                vbTab & "<Object Id=""5004"" Name=""IDB_CAMERA"">",
+                vbTab & vbTab & "<Hex>" & pngHex & "</Hex>",
+                vbTab & "</Object>",
+                vbTab & "<Object Id=""5100"" Name=""IDS_TEXT"" MimeType=""text/plain"">",
+                vbTab & vbTab & "<Hex>48616C6C6F</Hex>",
+                vbTab & "</Object>",
+                vbTab & "<Object Id=""5001"" Name=""IDB_CALLS"" MimeType=""image/bmp"">",
+                vbTab & vbTab & "<Hex>" & bmpHex & "</Hex>",
+                vbTab & "</Object>",
+                "</Defaults>",
+                "</BREWResources>"}
+    End Function
+
     ' Lets the preview finish loading its ImageLocation, as it has done before a user clicks it.
     Sub WaitForPicture(ByVal preview As PictureBox)
         Dim limit As Date = Now.AddSeconds(10)
