@@ -217,10 +217,10 @@ Public Class Main
                         ' Setting SelectedIndex on this multi-select list drops any other
                         ' selection and raises Bar_Files_SelectedIndexChanged. That handler still
                         ' reads the previous path, because the path list is updated only on the
-                        ' next line.
+                        ' next line, so the resolution box is set again below.
                         Bar_Files.SelectedIndex = BarfileSelectedIndex
                         Bar_Files_Path.Items(BarfileSelectedIndex) = GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex))
-                        GetPictureResolution(Bar_Files_Path.Items(BarfileSelectedIndex), Bar_Preview)
+                        Bar_Resolution.Text = GetPictureResolution(Bar_Files_Path.Items(BarfileSelectedIndex), Bar_Preview)
                         Bar_Preview.ImageLocation = Bar_Files_Path.Items(BarfileSelectedIndex)
                         ' Marks the entry so that saving reads the new file back into the bundle.
                         Picture_Changed.Items(BarfileSelectedIndex) = "True"
@@ -238,7 +238,7 @@ Public Class Main
                     Bar_Files.SelectedIndex = BarfileSelectedIndex
                     Bar_Files_Path.Items(BarfileSelectedIndex) = GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex))
 
-                    GetPictureResolution(Bar_Files_Path.Items(BarfileSelectedIndex), Bar_Preview)
+                    Bar_Resolution.Text = GetPictureResolution(Bar_Files_Path.Items(BarfileSelectedIndex), Bar_Preview)
                     Bar_Preview.ImageLocation = Bar_Files_Path.Items(BarfileSelectedIndex)
                     Picture_Changed.Items(BarfileSelectedIndex) = "True"
                 End If
@@ -281,7 +281,13 @@ Public Class Main
     Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
         'Hilfe aufrufen
         '--------------
-        System.Diagnostics.Process.Start("http://forum.brironix.com/")
+        ' Mono's shell start of an address throws instead of calling xdg-open, so there the address
+        ' goes to xdg-open directly.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "http://forum.brironix.com/")
+        Else
+            System.Diagnostics.Process.Start("http://forum.brironix.com/")
+        End If
     End Sub
 
     ''' <summary>

@@ -1,8 +1,10 @@
 Module Helpers
-    ' Writes a blank PNG of the given size to a new temp file and returns its path.
-    Function NewPicture(ByVal width As Integer, ByVal height As Integer) As String
+    ' Writes a blank PNG of the given size, with its top left pixel in the given colour, to a new
+    ' temp file and returns its path.
+    Function NewPicture(ByVal width As Integer, ByVal height As Integer, Optional ByVal corner As Color = Nothing) As String
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
         Using picture As New Bitmap(width, height)
+            If Not corner.IsEmpty Then picture.SetPixel(0, 0, corner)
             picture.Save(file, Imaging.ImageFormat.Png)
         End Using
         Return file
@@ -25,6 +27,18 @@ Module Helpers
                 vbTab & "</Object>",
                 "</Defaults>",
                 "</BREWResources>"}
+    End Function
+
+    ' A Main window as the open handler leaves it after a .bar of BrxLines: its png object listed
+    ' and extracted to the given file.
+    Function WindowWithBar(ByVal picture As String) As Main
+        Dim window As New Main
+        GetType(Main).GetField("BarArray", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(window, BrxLines("", ""))
+        window.Bar_Files.Items.Add("5004.png")
+        window.Bar_Files_Path.Items.Add(picture)
+        window.Picture_Starts.Items.Add(3L)
+        window.Picture_Changed.Items.Add("False")
+        Return window
     End Function
 
     ' Lets the preview finish loading its ImageLocation, as it has done before a user clicks it.

@@ -38,4 +38,45 @@ Public Class MainTests
         ClickOn(window.Bar_Preview)
         Assert.Empty(Application.OpenForms.OfType(Of Fullscreen))
     End Sub
+
+    <Fact>
+    Public Sub SelectingBarPictureShowsResolutionMimeAndFunction()
+        Dim window As Main = WindowWithBar(NewPicture(176, 220))
+        window.Bar_Files.SelectedIndex = 0
+        Assert.Equal("176 x 220", window.Bar_Resolution.Text)
+        Assert.Equal("image/png", window.Bar_MIME.Text)
+        Assert.Equal("Kamera aktiv", window.Bar_Function.Text)
+        Assert.Equal(PictureBoxSizeMode.Zoom, window.Bar_Preview.SizeMode)
+    End Sub
+
+    <Fact>
+    Public Sub SelectingGraphicShowsResolutionAndMime()
+        Dim graphic As String = NewPicture(40, 30)
+        Dim window As New Main
+        window.Graphic_Files.Items.Add("logo.PNG")
+        window.Graphic_Files_Path.Items.Add(graphic)
+        window.Graphic_Files.SelectedIndex = 0
+        Assert.Equal("40 x 30", window.Graphic_Resolution.Text)
+        Assert.Equal("image/png", window.Graphic_MIME.Text)
+        Assert.Equal(PictureBoxSizeMode.CenterImage, window.Graphic_Preview.SizeMode)
+        Assert.Equal(graphic, window.Graphic_Preview.ImageLocation)
+    End Sub
+
+    <Fact>
+    Public Sub SwapCopiesGraphicBesideThePictureAndMarksIt()
+        Dim picture As String = NewPicture(50, 40)
+        Dim graphic As String = NewPicture(50, 40, Color.Red)
+        Dim window As Main = WindowWithBar(picture)
+        window.Graphic_Files.Items.Add("new.png")
+        window.Graphic_Files_Path.Items.Add(graphic)
+        window.Bar_Files.SelectedIndex = 0
+        window.Graphic_Files.SelectedIndex = 0
+
+        ClickOn(window.Change_Image)
+        Dim changed As String = Path.Combine(Path.GetDirectoryName(picture), Path.GetFileNameWithoutExtension(picture) & "_changed.png")
+        Assert.Equal(File.ReadAllBytes(graphic), File.ReadAllBytes(changed))
+        Assert.Equal(changed, window.Bar_Files_Path.Items(0))
+        Assert.Equal(changed, window.Bar_Preview.ImageLocation)
+        Assert.Equal("True", window.Picture_Changed.Items(0))
+    End Sub
 End Class
