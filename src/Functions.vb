@@ -26,7 +26,7 @@ Module Functions
         Return OutputFilePath
     End Function
     ''' <summary>
-    ''' Returns the text between the last path separator (\ on Windows) and the last dot, so C:\a\b.c.bar gives b.c.
+    ''' Returns the text between the last path separator and the last dot, so C:\a\b.c.bar gives b.c.
     ''' With no dot, or a dot only in a folder name, the loop does not run and the result is Nothing
     ''' rather than "".
     ''' </summary>

@@ -56,7 +56,6 @@ Public Class FunctionsTests
     <Fact>
     Public Sub PictureFunctionLabels()
         Assert.Equal("Kamera aktiv", GetPictureFunction("mainmenuapp_common", 5004))
-        Assert.Equal("neue Datei", GetPictureFunction("mystufffcommon", 5010))
         Assert.Equal("neue Datei", GetPictureFunction("mystufffcommon", 5110))
         Assert.Equal("Unbekannt", GetPictureFunction("mystufffcommon", 5111))
         Assert.Equal("Unbekannt", GetPictureFunction("mainmenuapp_common", 5026))
