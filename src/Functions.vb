@@ -274,6 +274,7 @@ Module Functions
         Else
             Picture.SizeMode = PictureBoxSizeMode.CenterImage
         End If
+        bmp.Dispose()
         Return DispRes
     End Function
     ''' <summary>

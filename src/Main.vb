@@ -47,10 +47,11 @@ Public Class Main
             ' Stops once fewer than five elements remain from the current index on. An array with
             ' fewer than five elements lists nothing and shows no message.
             Do Until currentIndex > BarArray.Length - 5
-                ' -1 means no further picture was found from currentIndex on.
+                ' -1 means no further picture was found from currentIndex on. The message comes
+                ' only when no picture was listed before.
                 currentPicture = SearchNextPicture(BarArray, currentIndex)
                 If currentPicture = -1 Then
-                    MsgBox("Die Datei enthält keine Bilder.", MsgBoxStyle.Critical, "Achtung")
+                    If Picture_Starts.Items.Count = 0 Then MsgBox("Die Datei enthält keine Bilder.", MsgBoxStyle.Critical, "Achtung")
                     Exit Do
                 End If
 

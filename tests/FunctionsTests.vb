@@ -1,12 +1,5 @@
 Public Class FunctionsTests
 
-    ' A .bar that the Resource Editor compiles from the given .brx lines.
-    Private Function NewBar(ByVal lines As String()) As String
-        Dim bar As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".bar")
-        SaveBarFile(GetResourceEditorPath(), Path.ChangeExtension(bar, ".brx"), lines)
-        Return bar
-    End Function
-
     <Fact>
     Public Sub OpenFindsEveryBmpAndPngObject()
         Dim bar As String = NewBar(BrxLines("89504E47", "424D3A"))

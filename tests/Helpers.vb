@@ -29,6 +29,32 @@ Module Helpers
                 "</BREWResources>"}
     End Function
 
+    ' A .bar that the Resource Editor compiles from the given .brx lines.
+    Function NewBar(ByVal lines As String()) As String
+        Dim bar As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".bar")
+        SaveBarFile(GetResourceEditorPath(), Path.ChangeExtension(bar, ".brx"), lines)
+        Return bar
+    End Function
+
+    ' Runs the given action, as a click on a menu item, and answers each dialog that it opens with
+    ' the dialog's default button. Returns the dialogs' titles in the order they came.
+    Function AnswerDialogs(ByVal action As Action) As String()
+        Dim answered As New List(Of Form)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                       If dialog.Modal And Not answered.Contains(dialog) Then
+                                           answered.Add(dialog)
+                                           dialog.AcceptButton.PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        action()
+        timer.Dispose()
+        Return answered.Select(Function(dialog) dialog.Text).ToArray
+    End Function
+
     ' A Main window as the open handler leaves it after a .bar of BrxLines: its png object listed
     ' and extracted to the given file.
     Function WindowWithBar(ByVal picture As String) As Main

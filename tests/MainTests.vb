@@ -40,6 +40,22 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub OpenListsThePicturesAndWarnsOnlyWhenThereAreNone()
+        Dim lines As String() = BrxLines("89504E47", "424D3A")
+        Dim window As New Main
+        window.Show()
+        ' The png object followed by the text object: the png is listed without a message.
+        window.OpenFileDialog1.FileName = NewBar(lines.Take(9).Concat(lines.Skip(12)).ToArray)
+        Assert.Equal({"Bar Datei öffnen"}, AnswerDialogs(AddressOf window.BarDateiÖffnenToolStripMenuItem.PerformClick))
+        Assert.Equal({"5004.png"}, window.Bar_Files.Items.Cast(Of String).ToArray)
+        ' The text object alone gives "Die Datei enthält keine Bilder.".
+        window.OpenFileDialog1.FileName = NewBar(lines.Take(3).Concat(lines.Skip(6).Take(3)).Concat(lines.Skip(12)).ToArray)
+        Assert.Equal({"Bar Datei öffnen", "Achtung"}, AnswerDialogs(AddressOf window.BarDateiÖffnenToolStripMenuItem.PerformClick))
+        Assert.Empty(window.Bar_Files.Items)
+        window.Close()
+    End Sub
+
+    <Fact>
     Public Sub SelectingBarPictureShowsResolutionMimeAndFunction()
         Dim window As Main = WindowWithBar(NewPicture(176, 220))
         window.Bar_Files.SelectedIndex = 0
