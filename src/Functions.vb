@@ -185,7 +185,6 @@ Module Functions
     End Function
     Public Function GetID(ByVal Data As Array, ByVal Index As Long) As Long
         Dim erg As Long = 0
-        Dim temp As String = ""
         Dim Brx As String = Data(Index)
         ' A line without Object Id yields 0, which no case in GetPictureFunction matches.
         If InStr(Brx, "Object Id") Then
@@ -225,25 +224,22 @@ Module Functions
     ''' is 17 characters long and gives Mid(..., 8, 4) = 0A1B.
     ''' </summary>
     Public Function CutHex(ByVal Data As String) As String
-        Dim erg As String = Mid(Data, 8, (Data.Length - 13))
-        Return erg
+        Return Mid(Data, 8, (Data.Length - 13))
     End Function
     Public Function PasteHex(ByVal Data As String) As String
-        Dim erg As String = "<Hex>" & Data & "</Hex>"
-        Return erg
+        Return "<Hex>" & Data & "</Hex>"
     End Function
     ''' <summary>
     ''' Expects an even number of hex digits, each pair becoming one byte; "0AFF" gives {&amp;H0A,
     ''' &amp;HFF}. An empty string gives an empty array because the upper bound is -1.
     ''' </summary>
     Public Function StringToByteArray(ByVal Data As String) As Array
-        Dim zaehler1 As Long = Data.Length
-        Dim erg(CInt((zaehler1 / 2D) - 1)) As Byte
-        Dim zaehler0 As Long = 1
+        Dim erg(CInt((Data.Length / 2) - 1)) As Byte
+        Dim zaehler As Long = 1
         Dim n As Long = 0
-        While zaehler0 <= Data.Length
-            erg(n) = Convert.ToByte(Mid(Data, zaehler0, 2), 16)
-            zaehler0 = zaehler0 + 2
+        While zaehler <= Data.Length
+            erg(n) = Convert.ToByte(Mid(Data, zaehler, 2), 16)
+            zaehler = zaehler + 2
             n = n + 1
         End While
         Return erg
@@ -255,18 +251,16 @@ Module Functions
             ' "0A". The output is uppercase and twice as long as the input, the reverse of
             ' StringToByteArray.
             If Hex(Data(i)).Length = 2 Then
-                temp &= Hex(Data(i)).ToString
+                temp &= Hex(Data(i))
             Else
-                temp &= "0" & Hex(Data(i)).ToString
+                temp &= "0" & Hex(Data(i))
             End If
         Next
         Return temp
     End Function
     Public Function GetPictureResolution(ByVal Pfad As String, ByRef Picture As PictureBox) As String
-        Dim bmp As Bitmap = CType(Image.FromFile(Pfad), Bitmap)
-        Dim DispWidth As String = bmp.Width.ToString
-        Dim DispHeight As String = bmp.Height.ToString
-        Dim DispRes = DispWidth & " x " & DispHeight
+        Dim bmp As Bitmap = Image.FromFile(Pfad)
+        Dim DispRes = bmp.Width & " x " & bmp.Height
         ' A picture wider or taller than 90 pixels is scaled to fit the box. Smaller ones are
         ' shown centered at their own size. The result reads like "176 x 220".
         If bmp.Width > 90 Or bmp.Height > 90 Then
