@@ -107,8 +107,8 @@ Public Class Main
     Private Sub MarkierteGrafikenSpeichernToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MarkierteGrafikenSpeichernToolStripMenuItem.Click
         'Markierte Grafiken speichern
         '----------------------------
-        Dim TempString1 As String
-        Dim TempString2 As String
+        Dim ExportName As String
+        Dim ExportFolder As String
 
         Dim currentIndex As Long
 
@@ -121,18 +121,18 @@ Public Class Main
         If selectedfiles = True Then
             FolderBrowserDialog1.Description = "Wählen Sie den Ordner aus in dem die Grafiken gespeichert werden sollen:"
             If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                TempString2 = FolderBrowserDialog1.SelectedPath
+                ExportFolder = FolderBrowserDialog1.SelectedPath
                 For currentIndex = 0 To Bar_Files.Items.Count - 1
                     If Bar_Files.GetSelected(currentIndex) = True Then
-                        TempString1 = ""
+                        ExportName = ""
                         ' With both options checked the name is "<ID> - <function>
                         ' [<resolution>].<ext>". Each unchecked option drops its part.
-                        TempString1 = TempString1 & GetID(BarArray, Picture_Starts.Items(currentIndex))
-                        If FunktionImDateinamenToolStripMenuItem.Checked = True Then TempString1 = TempString1 & " - " & GetPictureFunction(GetBrxName(BarArray), GetID(BarArray, Picture_Starts.Items(currentIndex)))
-                        If AuflösungImDateinamenToolStripMenuItem.Checked = True Then TempString1 = TempString1 & " [" & GetPictureResolution(Bar_Files_Path.Items(currentIndex), Bar_Preview) & "]"
-                        TempString1 = TempString1 & "." & CutMime(GetSMime(BarArray, Picture_Starts.Items(currentIndex)))
+                        ExportName = ExportName & GetID(BarArray, Picture_Starts.Items(currentIndex))
+                        If FunktionImDateinamenToolStripMenuItem.Checked = True Then ExportName = ExportName & " - " & GetPictureFunction(GetBrxName(BarArray), GetID(BarArray, Picture_Starts.Items(currentIndex)))
+                        If AuflösungImDateinamenToolStripMenuItem.Checked = True Then ExportName = ExportName & " [" & GetPictureResolution(Bar_Files_Path.Items(currentIndex), Bar_Preview) & "]"
+                        ExportName = ExportName & "." & CutMime(GetSMime(BarArray, Picture_Starts.Items(currentIndex)))
                         ' Files of the same name in the target folder are overwritten.
-                        My.Computer.FileSystem.CopyFile(Bar_Files_Path.Items(currentIndex), TempString2 & IO.Path.DirectorySeparatorChar & ToFileName(TempString1), True)
+                        My.Computer.FileSystem.CopyFile(Bar_Files_Path.Items(currentIndex), ExportFolder & IO.Path.DirectorySeparatorChar & ToFileName(ExportName), True)
                     End If
                 Next
                 MsgBox("Alle Dateien wurden erfolgreich gespeichert.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Erfolgreich")
