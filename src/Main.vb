@@ -145,15 +145,12 @@ Public Class Main
     Private Sub OrdnerÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrdnerÖffnenToolStripMenuItem.Click
         'Grafik-Ordner öffnen
         '--------------------
-        Dim TempString As String
-
         FolderBrowserDialog1.Description = "Wählen Sie den Ordner mit den Grafiken aus:"
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            TempString = FolderBrowserDialog1.SelectedPath
             Dim Filelist As Array
             Dim currentIndex As Integer
 
-            Filelist = IO.Directory.GetFiles(TempString)
+            Filelist = IO.Directory.GetFiles(FolderBrowserDialog1.SelectedPath)
             Graphic_Files.Items.Clear()
             Graphic_Files_Path.Items.Clear()
             For currentIndex = 0 To Filelist.Length - 1
@@ -208,13 +205,11 @@ Public Class Main
                         For currentIndex = 0 To Graphic_Files.Items.Count - 1
                             If Graphic_Files.GetSelected(currentIndex) = True Then GraphicfileSelectedIndex = currentIndex
                         Next
-                        Dim TempString1 As String
-                        TempString1 = Graphic_Files_Path.Items(GraphicfileSelectedIndex)
                         ' The replacement is copied next to the extracted temp image as
                         ' "<name>_changed.<ext>", so 12.png gives 12_changed.png and the extracted
                         ' image stays as it is. A second swap on the same entry starts from the
                         ' new path and gives 12_changed_changed.png.
-                        System.IO.File.Copy(TempString1, GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
+                        System.IO.File.Copy(Graphic_Files_Path.Items(GraphicfileSelectedIndex), GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
                         ' Setting SelectedIndex on this multi-select list drops any other
                         ' selection and raises Bar_Files_SelectedIndexChanged. That handler still
                         ' reads the previous path, because the path list is updated only on the
@@ -233,9 +228,7 @@ Public Class Main
                     For currentIndex = 0 To Graphic_Files.Items.Count - 1
                         If Graphic_Files.GetSelected(currentIndex) = True Then GraphicfileSelectedIndex = currentIndex
                     Next
-                    Dim TempString1 As String
-                    TempString1 = Graphic_Files_Path.Items(GraphicfileSelectedIndex)
-                    System.IO.File.Copy(TempString1, GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
+                    System.IO.File.Copy(Graphic_Files_Path.Items(GraphicfileSelectedIndex), GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex)), True)
                     Bar_Files.SelectedIndex = BarfileSelectedIndex
                     Bar_Files_Path.Items(BarfileSelectedIndex) = GetFilePath(Bar_Files_Path.Items(BarfileSelectedIndex)) & IO.Path.DirectorySeparatorChar & GetFileName(Bar_Files_Path.Items(BarfileSelectedIndex)) & "_changed." & GetFileExtension(Bar_Files_Path.Items(BarfileSelectedIndex))
 
